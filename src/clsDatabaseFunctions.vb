@@ -180,6 +180,7 @@ Public Class clsDatabaseFunctions
             For Each DR In DS.Tables(0).Rows
                 If DR.Item("UsersUserName") = strUserName And DR.Item("UsersPassword") = strPassword Then
                     blnResult = True
+                    gUserID = DR.Item("PCUserID")
                 End If
             Next
 

@@ -225,7 +225,7 @@ Public Class frmAudit
 
         Try
             Select Case scannerEvent
-                Case DLScannerEvent.newData
+                Case DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     strText = sender.BarcodeDataAsText
                     ' Each scan fills the first empty field in the order site, location, asset. A
                     ' site or location must be set before later scans count as asset numbers.

@@ -96,7 +96,7 @@ Public Class frmCheckIn
             ' Examine the event.
             Select Case (scannerEvent)
                 ' Data is available; query the scanner object.
-                Case DLScannerEvent.DLDataAvailable
+                Case DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     strBarcode = sender.BarcodeDataAsText
                     txtAssetNo.Text = strBarcode
                     ' A scan saves at once, running the same validation and insert as the Save

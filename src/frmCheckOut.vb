@@ -126,7 +126,7 @@ Public Class frmCheckOut
         Try
             ' Form the string.
             Select Case scannerEvent
-                Case DLScannerEvent.dlDataReadComplete
+                Case DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     strTemp = sender.BarcodeDataAsText
 
                     ' The first scan fills the contact only when it is empty. Every later scan is

@@ -142,7 +142,7 @@ Public Class frmDispose
 
             Select Case scannerEvent
 
-                Case DLScannerEvent.DL_SCAN
+                Case DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
 
                     strRead = sender.BarcodeDataAsText
 

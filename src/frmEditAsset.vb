@@ -107,7 +107,7 @@ Public Class frmEditAsset
         Close()
     End Sub
 
-    Private Sub chkAssetNo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAssetNo.CheckStateChanged
+    Private Sub chkAssetNo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAssetNo.CheckedChanged
         If chkAssetNo.Checked = True Then
             ' Each handler acts only when its own box becomes checked, so clearing the other box
             ' here does not bounce back.
@@ -120,7 +120,7 @@ Public Class frmEditAsset
         End If
     End Sub
 
-    Private Sub chkSiteLocation_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSiteLocation.CheckStateChanged
+    Private Sub chkSiteLocation_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSiteLocation.CheckedChanged
         If chkSiteLocation.Checked = True Then
             chkAssetNo.Checked = False
             txtSite.Text = ""
@@ -138,7 +138,7 @@ Public Class frmEditAsset
 
     Private Sub frmEditAsset_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Try
-
+            Scanner.Dispose()
         Catch ex As Exception
 
         End Try
@@ -180,7 +180,7 @@ Public Class frmEditAsset
         Dim strRetBarcode As String = ""
         Try
             Select Case scannerEvent
-                Case DLScannerEvent.DataReady
+                Case DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     strRetBarcode = sender.BarcodeDataAsText
                     If chkAssetNo.Checked = True Then
                         txtAssetNo.Text = strRetBarcode

@@ -105,7 +105,7 @@ Public Class frmMaintenance
         Dim Barcode As String = ""
         Try
             Select Case scannerEvent
-                Case datalogic.pdc.DLScannerEvent.DLSCANNER_BARCODE_DATA
+                Case datalogic.pdc.DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     'START OF SCAN DATA
                     Barcode = sender.BarcodeDataAsText
                     txtAssetNo.Text = Barcode

@@ -145,7 +145,7 @@ Public Class frmMove
             ' Only decode events are handled; other scanner events are ignored.
             Select Case scannerEvent
 
-                Case datalogic.pdc.DLScannerEvent.DL_SCANNER_EVENT_DECODE
+                Case datalogic.pdc.DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
 
                     strBarcode = sender.BarcodeDataAsText
                     'Continuous ScannerData scanning

@@ -45,7 +45,7 @@ Public Class frmNewLocation
         Dim strBarcode As String = ""
         Try
             Select Case scannerEvent
-                Case datalogic.pdc.DLScannerEvent.barScanData
+                Case datalogic.pdc.DLScannerEvent.DLSCANNER_EVENT_READ_SCANNER
                     strBarcode = sender.BarcodeDataAsText
                     txtLocation.Text = strBarcode
             End Select

@@ -255,6 +255,7 @@ Module mdlSQLCE
             clsDatabaseFunctions.InsertCondition(1, "Good")
             clsDatabaseFunctions.InsertCondition(2, "Bad")
             clsDatabaseFunctions.InsertCategory(1, "Peace")
+            clsDatabaseFunctions.InsertUsers(1, "admin", "admin")
         Catch ex As Exception
             ' Any failure stops the remaining inserts; rows already inserted stay.
             MessageBox.Show("Error CreateTestData " + ex.Message)
