@@ -1,0 +1,48 @@
+' Job 2, through frmLogon as Main shows it.
+Public Class LogonTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub TheSamplePairOpensTheMainMenu()
+        Dim menuShown As Boolean
+        Dialogs.Enqueue(Sub(f)
+                            Dim logon As frmLogon = CType(f, frmLogon)
+                            logon.txtUserName.Text = "admin"
+                            logon.txtPassword.Text = "admin"
+                            PressKey(logon, Keys.Enter)
+                        End Sub)
+        Dialogs.Enqueue(Sub(f)
+                            menuShown = TypeOf f Is frmMainMenu
+                            f.Close()
+                        End Sub)
+        mdlSubMain.gUserID = 0
+        mdlSubMain.Main()
+        Assert.True(mdlSubMain.boolLoginAllowed)
+        Assert.True(menuShown)
+        Assert.Equal(1, mdlSubMain.gUserID)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPairKeepsTheLogonOpenAndExitEnds()
+        Dim stillOpen As New System.Collections.Generic.List(Of Boolean)
+        Dialogs.Enqueue(Sub(f)
+                            Dim logon As frmLogon = CType(f, frmLogon)
+                            logon.txtUserName.Text = "admin"
+                            logon.txtPassword.Text = "wrong"
+                            logon.btnLogon.PerformClick()
+                            stillOpen.Add(logon.Visible)
+                            logon.txtUserName.Text = ""
+                            logon.txtPassword.Text = "admin"
+                            logon.btnLogon.PerformClick()
+                            stillOpen.Add(logon.Visible)
+                            logon.btnExit.PerformClick()
+                        End Sub)
+        mdlSubMain.Main()
+        Assert.False(mdlSubMain.boolLoginAllowed)
+        Assert.Equal({True, True}, stillOpen)
+        Assert.Equal(2, Messages.Count)
+        Assert.All(Messages, Sub(m) Assert.StartsWith("User Could Not be Logged on", m))
+        Assert.Empty(Application.OpenForms)
+    End Sub
+End Class
