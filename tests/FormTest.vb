@@ -10,7 +10,8 @@ Imports System.Threading
 ' The base of the tests. The first test makes one database in a new folder through Main's start
 ' steps; all tests share it, each with rows of its own. Standard input is replaced by a queue, so a
 ' test scans as a user types a line. A timer answers what a form opens: a message box is closed with
-' Answer and its text kept in Messages; any other form is handed to the next action in Dialogs.
+' Answer and its text kept in Messages; any other form is handed to the next action in Dialogs, and
+' a dialog that no action waits for is closed.
 Public MustInherit Class FormTest
     Implements IDisposable
 
@@ -55,16 +56,17 @@ Public MustInherit Class FormTest
     Private Sub ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If seen.Contains(f) OrElse Not f.Visible Then Continue For
-            seen.Add(f) : Console.Error.WriteLine("FORM: " & f.GetType().Name)
+            seen.Add(f)
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Console.Error.WriteLine("MSG: " & Messages.Last())
                 f.DialogResult = Answer
             ElseIf Dialogs.Count > 0 Then
                 ' Run outside the tick, so that the timer goes on ticking for what this opens.
                 Dim handler As Action(Of Form) = Dialogs.Dequeue()
                 Dim target As Form = f
                 f.BeginInvoke(New MethodInvoker(Sub() handler(target)))
+            ElseIf f.Modal Then
+                f.Close()
             End If
         Next
     End Sub

@@ -67,6 +67,7 @@ Public Class NewAssetTests
                       "Must Select An Asset Type that Exists"}, Messages)
         Assert.Empty(Rows("SELECT * FROM Asset WHERE AssetNo = 'NA201'"))
         Messages.Clear()
+        f.txtSite.Text = "S9"
         f.btnLocation.PerformClick()
         Assert.Equal({"Must select a Site that exists"}, Messages)
     End Sub

@@ -18,7 +18,7 @@ Public Class StartTests
         Assert.True(File.Exists(Path.Combine(DatabaseFolder, "Data", "MobileAsset.sdf")))
         Assert.All(Tables, Sub(t) Assert.True(mdlSQLCE.SQLCECheckTableExists(t, mdlSQLCE.strConnectionStringCE), t))
         Assert.Equal({"1 S1", "2 S2"}, Rows("SELECT * FROM Site").Cast(Of DataRow).Select(Function(r) r("SiteID") & " " & r("SiteBarcode")))
-        Assert.Equal(2, clsDatabaseFunctions.GetLocationDataSet("S1", "").Tables(0).Rows.Count)
+        Assert.Equal({"S1 L11", "S1 L12", "S2 L21", "S2 L22"}, Rows("SELECT * FROM Location WHERE LocationCEID <= 4").Cast(Of DataRow).Select(Function(r) r("SiteBarcode") & " " & r("LocationBarcode")))
         Assert.Equal("10", clsDatabaseFunctions.GetAssetTypeDataSet("T1").Tables(0).Rows(0)("CODuration"))
         Assert.Equal("1008", clsDatabaseFunctions.GetEmployeeDataSet("").Tables(0).Rows(0)("ContactBarcode"))
         Assert.Equal("1011", clsDatabaseFunctions.GetOtherCompanyEmployeeDataSet("").Tables(0).Rows(0)("ContactBarcode"))
