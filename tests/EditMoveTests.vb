@@ -5,7 +5,6 @@ Public Class EditMoveTests
     <Fact>
     Public Sub AnAssetFoundByNumberOpensFilledAndItsEditIsSaved()
         AddAsset("ED100", "S1", "L11")
-        mdlSubMain.gUserID = 7
         Dim f As frmEditAsset = Open(Of frmEditAsset)(Function(m) m.btnEditAsset)
         Dialogs.Enqueue(Sub(d)
                             CType(d, frmAsset).txtAssetNo.Text = "ED100"
@@ -26,7 +25,7 @@ Public Class EditMoveTests
         Assert.Equal("S1/L11/Desc ED100", shown)
         Dim asset As DataRow = Rows("SELECT * FROM Asset WHERE AssetNo = 'ED100'")(0)
         Assert.Equal({"S1", "L12", "Edited"}, {asset("SiteCode"), asset("LocationCode"), asset("Description")})
-        Assert.Equal("7", Rows("SELECT * FROM EditAsset WHERE AssetNo = 'ED100'")(1)("UserID"))
+        Assert.Equal(2, Rows("SELECT * FROM EditAsset WHERE AssetNo = 'ED100'").Count)
         Assert.Empty(Messages)
     End Sub
 

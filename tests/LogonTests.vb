@@ -1,4 +1,4 @@
-' Job 2, through frmLogon as Main shows it.
+' Job 2, through frmLogon as Main shows it; an asset saved after logon is logged with the user's id.
 Public Class LogonTests
     Inherits FormTest
 
@@ -13,6 +13,13 @@ Public Class LogonTests
                         End Sub)
         Dialogs.Enqueue(Sub(f)
                             menuShown = TypeOf f Is frmMainMenu
+                            CType(f, frmMainMenu).btnNewAsset.PerformClick()
+                            Dim asset As frmNewAsset = Application.OpenForms.OfType(Of frmNewAsset)().Single()
+                            asset.txtSite.Text = "S1"
+                            asset.txtLocation.Text = "L11"
+                            asset.txtAssetNo.Text = "LG100"
+                            asset.txtAssetType.Text = "T1"
+                            asset.btnSave.PerformClick()
                             f.Close()
                         End Sub)
         mdlSubMain.gUserID = 0
@@ -20,6 +27,7 @@ Public Class LogonTests
         Assert.True(mdlSubMain.boolLoginAllowed)
         Assert.True(menuShown)
         Assert.Equal(1, mdlSubMain.gUserID)
+        Assert.Equal("1", Rows("SELECT * FROM EditAsset WHERE AssetNo = 'LG100'")(0)("UserID"))
         Assert.Empty(Messages)
     End Sub
 

@@ -9,7 +9,6 @@ Public Class NewAssetTests
 
     <Fact>
     Public Sub ANewAssetPickedThroughTheLookupsIsSavedAndTheFormClears()
-        mdlSubMain.gUserID = 5
         Dim f As frmNewAsset = NewAssetForm()
         Dialogs.Enqueue(Sub(d)
                             CType(d, frmSite).txtSite.Text = "S2"
@@ -37,7 +36,7 @@ Public Class NewAssetTests
         Dim asset As DataRow = Rows("SELECT * FROM Asset WHERE AssetNo = 'NA100'")(0)
         Assert.Equal({"T1", "S2", "L22", "Scanner gun", "SN-1", "D2"},
                      {asset("AssetTypeCode"), asset("SiteCode"), asset("LocationCode"), asset("Description"), asset("SerialNo"), asset("DepartmentCode")})
-        Assert.Equal("5", Rows("SELECT * FROM EditAsset WHERE AssetNo = 'NA100'")(0)("UserID"))
+        Assert.Equal(1, Rows("SELECT * FROM EditAsset WHERE AssetNo = 'NA100'").Count)
         Assert.Equal("", f.txtSite.Text & f.txtLocation.Text & f.txtAssetNo.Text & f.txtAssetType.Text & f.txtDescription.Text)
         Assert.Empty(Messages)
     End Sub
