@@ -13,16 +13,9 @@ Public Class AuditDisposeTests
         AddAsset("AU101", "S2", "L21")
         AddAsset("AU102", "S2", "L22")
         Dim f As frmAudit = Open(Of frmAudit)(Function(m) m.btnAudit)
-        Dialogs.Enqueue(Sub(d)
-                            CType(d, frmSite).txtSite.Text = "S2"
-                            CType(d, frmSite).btnSearch.PerformClick()
-                            CType(d, frmSite).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickSite("S2"))
         f.btnSite.PerformClick()
-        Dialogs.Enqueue(Sub(d)
-                            PickRow(CType(d, frmLocation).dgSite, "LocationBarcode", "L22")
-                            CType(d, frmLocation).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickLocation("L22"))
         f.btnLocation.PerformClick()
         For Each assetNo As String In {"AU100", "AU101", "AU199"}
             f.txtAssetNo.Text = assetNo
@@ -57,11 +50,7 @@ Public Class AuditDisposeTests
     Public Sub ADisposalStoresTheReasonsPCIDAndNeedsAKnownAsset()
         AddAsset("DI100", "S1", "L11")
         Dim f As frmDispose = Open(Of frmDispose)(Function(m) m.btnDispose)
-        Dialogs.Enqueue(Sub(d)
-                            CType(d, frmAsset).txtAssetNo.Text = "DI100"
-                            CType(d, frmAsset).btnSearch.PerformClick()
-                            CType(d, frmAsset).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickAsset("DI100"))
         f.btnAssetNo.PerformClick()
         f.cbReason.Text = "Destroyed"
         f.btnSave.PerformClick()
@@ -84,11 +73,7 @@ Public Class AuditDisposeTests
     Public Sub MaintenanceIsLoggedWithTheConditionsPCIDForAKnownAsset()
         AddAsset("MA100", "S1", "L11")
         Dim f As frmMaintenance = Open(Of frmMaintenance)(Function(m) m.btnMaintenance)
-        Dialogs.Enqueue(Sub(d)
-                            CType(d, frmAsset).txtAssetNo.Text = "MA100"
-                            CType(d, frmAsset).btnSearch.PerformClick()
-                            CType(d, frmAsset).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickAsset("MA100"))
         f.btnAssetNo.PerformClick()
         Assert.Equal("Desc MA100", f.txtDescription.Text)
         f.cbCondition.SelectedIndex = 1

@@ -110,6 +110,30 @@ Public MustInherit Class FormTest
         grid.CurrentRowIndex = table.Rows.IndexOf(table.Select(column & " = '" & value & "'")(0))
     End Sub
 
+    ' What a user does in the lookup forms: search for the code and pick its row.
+    Protected Shared Function PickSite(ByVal code As String) As Action(Of Form)
+        Return Sub(d)
+                   CType(d, frmSite).txtSite.Text = code
+                   CType(d, frmSite).btnSearch.PerformClick()
+                   CType(d, frmSite).btnOK.PerformClick()
+               End Sub
+    End Function
+
+    Protected Shared Function PickLocation(ByVal code As String) As Action(Of Form)
+        Return Sub(d)
+                   PickRow(CType(d, frmLocation).dgSite, "LocationBarcode", code)
+                   CType(d, frmLocation).btnOK.PerformClick()
+               End Sub
+    End Function
+
+    Protected Shared Function PickAsset(ByVal assetNo As String) As Action(Of Form)
+        Return Sub(d)
+                   CType(d, frmAsset).txtAssetNo.Text = assetNo
+                   CType(d, frmAsset).btnSearch.PerformClick()
+                   CType(d, frmAsset).btnOK.PerformClick()
+               End Sub
+    End Function
+
     Protected Shared Function Rows(ByVal sql As String) As DataRowCollection
         Return mdlSQLCE.SQLCEReturnDataSet(sql).Tables(0).Rows
     End Function

@@ -71,11 +71,7 @@ Public Class LoanTests
     Public Sub AnAssetIsCheckedInAndShownAndAnEmptyOrUnknownOneRefused()
         AddAsset("CI100", "S1", "L11")
         Dim f As frmCheckIn = Open(Of frmCheckIn)(Function(m) m.btnCheckIn)
-        Dialogs.Enqueue(Sub(d)
-                            CType(d, frmAsset).txtAssetNo.Text = "CI100"
-                            CType(d, frmAsset).btnSearch.PerformClick()
-                            CType(d, frmAsset).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickAsset("CI100"))
         f.btnAssetNo.PerformClick()
         f.btnSave.PerformClick()
         Assert.Equal(1, Rows("SELECT * FROM CheckIn WHERE AssetNo = 'CI100'").Count)

@@ -10,16 +10,9 @@ Public Class NewAssetTests
     <Fact>
     Public Sub ANewAssetPickedThroughTheLookupsIsSavedAndTheFormClears()
         Dim f As frmNewAsset = NewAssetForm()
-        Dialogs.Enqueue(Sub(d)
-                            CType(d, frmSite).txtSite.Text = "S2"
-                            CType(d, frmSite).btnSearch.PerformClick()
-                            CType(d, frmSite).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickSite("S2"))
         f.btnSite.PerformClick()
-        Dialogs.Enqueue(Sub(d)
-                            PickRow(CType(d, frmLocation).dgSite, "LocationBarcode", "L22")
-                            CType(d, frmLocation).btnOK.PerformClick()
-                        End Sub)
+        Dialogs.Enqueue(PickLocation("L22"))
         f.btnLocation.PerformClick()
         Dialogs.Enqueue(Sub(d) CType(d, frmAssetType).btnOK.PerformClick())
         f.btnAssetType.PerformClick()
