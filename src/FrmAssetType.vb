@@ -22,6 +22,7 @@ Public Class frmAssetType
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 1 is AssetTypeBarcode in DataGridTableStyle1 (column 0 is the hidden ID), so
         ' reordering those column styles changes what is returned.
+        If Me.dgAssetType.CurrentRowIndex = -1 OrElse IsDBNull(Me.dgAssetType.Item(Me.dgAssetType.CurrentRowIndex, 1)) Then Exit Sub
         gStrAssetType = CStr(Me.dgAssetType.Item(Me.dgAssetType.CurrentRowIndex, 1))
         Me.Close()
     End Sub
@@ -35,6 +36,7 @@ Public Class frmAssetType
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Dim FrmNewAssetType As New frmNewAssetType
         FrmNewAssetType.ShowDialog()
+        FrmNewAssetType.Dispose()
         ' Reload after the dialog closes so a newly added type shows up under the current search
         ' text.
         PopulateDG()

@@ -6,7 +6,7 @@ Imports System.Drawing
 
 Public Class clsDatabaseFunctions
 
-    Private Shared Function SqlText(ByVal strValue As String) As String
+    Friend Shared Function SqlText(ByVal strValue As String) As String
         Return Replace(strValue, "'", "''")
     End Function
 
@@ -17,7 +17,7 @@ Public Class clsDatabaseFunctions
         Dim blnResult As Boolean = False
         Try
             DS = CType(GetSiteDataSet(strSite), DataSet)
-            If DS.Tables(0).Rows.Count >= 1 Then
+            If DS.Tables(0).Select("SiteBarcode = '" & SqlText(strSite) & "'").Length >= 1 Then
                 blnResult = True
             Else
                 blnResult = False
@@ -25,7 +25,7 @@ Public Class clsDatabaseFunctions
         Catch ex As Exception
             MessageBox.Show("Error SiteExists :" & ex.Message)
         Finally
-            DS.Dispose()
+            If DS IsNot Nothing Then DS.Dispose()
         End Try
 
         Return blnResult
@@ -37,7 +37,7 @@ Public Class clsDatabaseFunctions
         Dim blnResult As Boolean = False
         Try
             DS = CType(GetLocationDataSet(strSite, strLocation), DataSet)
-            If DS.Tables(0).Rows.Count >= 1 Then
+            If DS.Tables(0).Select("SiteBarcode = '" & SqlText(strSite) & "' AND LocationBarcode = '" & SqlText(strLocation) & "'").Length >= 1 Then
                 blnResult = True
             Else
                 blnResult = False
@@ -45,7 +45,7 @@ Public Class clsDatabaseFunctions
         Catch ex As Exception
             MessageBox.Show("Error LocationExists :" & ex.Message)
         Finally
-            DS.Dispose()
+            If DS IsNot Nothing Then DS.Dispose()
         End Try
 
         Return blnResult
@@ -57,7 +57,7 @@ Public Class clsDatabaseFunctions
         Dim blnResult As Boolean = False
         Try
             DS = CType(GetAssetTypeDataSet(strTypeBarcode), DataSet)
-            If DS.Tables(0).Rows.Count >= 1 Then
+            If DS.Tables(0).Select("AssetTypeBarcode = '" & SqlText(strTypeBarcode) & "'").Length >= 1 Then
                 blnResult = True
             Else
                 blnResult = False
@@ -65,7 +65,7 @@ Public Class clsDatabaseFunctions
         Catch ex As Exception
             MessageBox.Show("Error AssetTypeExists :" & ex.Message)
         Finally
-            DS.Dispose()
+            If DS IsNot Nothing Then DS.Dispose()
         End Try
 
         Return blnResult
@@ -77,7 +77,7 @@ Public Class clsDatabaseFunctions
         Dim blnResult As Boolean = False
         Try
             DS = CType(GetAssetDataSet(strAssetNo), DataSet)
-            If DS.Tables(0).Rows.Count >= 1 Then
+            If DS.Tables(0).Select("AssetNo = '" & SqlText(strAssetNo) & "'").Length >= 1 Then
                 blnResult = True
             Else
                 blnResult = False
@@ -85,7 +85,7 @@ Public Class clsDatabaseFunctions
         Catch ex As Exception
             MessageBox.Show("Error AssetExists :" & ex.Message)
         Finally
-            DS.Dispose()
+            If DS IsNot Nothing Then DS.Dispose()
         End Try
 
         Return blnResult
@@ -419,7 +419,7 @@ Public Class clsDatabaseFunctions
         Dim DS As DataSet
         Dim strSQL As String
         Try
-            strSQL = "SELECT * From Audit"
+            strSQL = "SELECT * From Audit WHERE AssetNo = '" & SqlText(strAssetNo) & "'"
 
             DS = mdlSQLCE.SQLCEReturnDataSet(strSQL)
 
@@ -572,10 +572,10 @@ Public Class clsDatabaseFunctions
         End Try
     End Sub
 
-    Public Shared Sub InsertContacts(ByVal strContactBarcode As Integer, ByVal intContactIsEmployee As Integer)
+    Public Shared Sub InsertContacts(ByVal strContactBarcode As String, ByVal intContactIsEmployee As Integer)
         Dim strSQL As String
         strSQL = "INSERT INTO Contacts (ContactBarcode,ContactIsEmployee)" & _
-                 "VALUES ('" & strContactBarcode & "'," & intContactIsEmployee & ")"
+                 "VALUES ('" & SqlText(strContactBarcode) & "'," & intContactIsEmployee & ")"
         Try
             mdlSQLCE.SQLCEExecuteSQLStatement(strSQL, strConnectionString)
 
@@ -605,9 +605,9 @@ Public Class clsDatabaseFunctions
         strSQL = "INSERT INTO Asset (AssetNo,AssetTypeCode,SiteCode,LocationCode,Description,SerialNo,DepartmentCode)" & _
                  "VALUES ('" & SqlText(strAssetNo) & "','" & SqlText(strAssetTypeBarcode) & "','" & SqlText(strSiteCode) & "','" & SqlText(strLocationCode) & "','" & SqlText(strDescription) & "','" & SqlText(strSerialNo) & "','" & SqlText(strDepartmentCode) & "')"
 
-        InsertEditAsset(strAssetNo)
         Try
             mdlSQLCE.SQLCEExecuteSQLStatement(strSQL, strConnectionString)
+            InsertEditAsset(strAssetNo)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "InsertAssets:", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -743,8 +743,8 @@ Public Class clsDatabaseFunctions
         strSQL = "UPDATE Asset SET  SiteCode ='" & SqlText(strSiteCode) & "', LocationCode ='" & SqlText(strLocationCode) & "', AssetTypeCode ='" & SqlText(strAssetTypeBarcode) & "', Description ='" & SqlText(strDescription) & _
                  "', SerialNo ='" & SqlText(strSerialNo) & "', DepartmentCode ='" & SqlText(strDepartmentCode) & "' WHERE AssetNo='" & SqlText(strAssetNo) & "'"
         Try
-            InsertEditAsset(strAssetNo)
             mdlSQLCE.SQLCEExecuteSQLStatement(strSQL, strConnectionString)
+            InsertEditAsset(strAssetNo)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "UpdateAsset", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -772,10 +772,16 @@ Public Class clsDatabaseFunctions
         Dim strAssetType As String = ""
         Try
             DS = CType(GetAssetDataSet(strAssetNo), DataSet)
-            If DS.Tables(0).Rows.Count = 1 Then
-                strAssetType = DS.Tables(0).Rows(0).Item("AssetTypeCode")
+            Dim drAsset As DataRow() = DS.Tables(0).Select("AssetNo = '" & SqlText(strAssetNo) & "'")
+            If drAsset.Length = 1 Then
+                strAssetType = drAsset(0).Item("AssetTypeCode")
                 DSType = CType(GetAssetTypeDataSet(strAssetType), DataSet)
-                intNumberOfDays = DSType.Tables(0).Rows(0).Item("CODuration")
+                Dim drType As DataRow() = DSType.Tables(0).Select("AssetTypeBarcode = '" & SqlText(strAssetType) & "'")
+                If drType.Length = 0 Then
+                    intNumberOfDays = -1
+                Else
+                    intNumberOfDays = drType(0).Item("CODuration")
+                End If
             Else
                 intNumberOfDays = -1
             End If
@@ -783,7 +789,7 @@ Public Class clsDatabaseFunctions
         Catch ex As Exception
             MessageBox.Show("Error AssetGetNumberOfDays :" & ex.Message)
         Finally
-            DS.Dispose()
+            If DS IsNot Nothing Then DS.Dispose()
             If DSType IsNot Nothing Then
                 DSType.Dispose()
             End If

@@ -72,6 +72,7 @@ Public Class frmAsset
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 1 of the current grid row is taken as the asset number, so this depends on the
         ' column order of the first table that GetAssetDataSet returns.
+        If dgAsset.CurrentRowIndex = -1 OrElse IsDBNull(dgAsset.Item(dgAsset.CurrentRowIndex, 1)) Then Exit Sub
         gStrAssetNo = dgAsset(dgAsset.CurrentRowIndex, 1)
         Me.Close()
 

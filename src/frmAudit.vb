@@ -17,6 +17,7 @@ Public Class frmAudit
         frmSiteSelect = New frmSite
 
         frmSiteSelect.ShowDialog()
+        frmSiteSelect.Dispose()
 
         If gStrSiteCode <> "" Then
             txtSite.Text = gStrSiteCode
@@ -46,6 +47,7 @@ Public Class frmAudit
         gStrSiteCode = txtSite.Text
         frmLocationSelect = New frmLocation
         frmLocationSelect.ShowDialog()
+        frmLocationSelect.Dispose()
 
         If gStrLocationCode = "" Then
             ' Person skipped the select - dont complain just let then try again
@@ -69,6 +71,7 @@ Public Class frmAudit
         frmAssetSelect = New frmAsset
 
         frmAssetSelect.ShowDialog()
+        frmAssetSelect.Dispose()
 
         If gStrAssetNo <> "" Then
             txtAssetNo.Text = gStrAssetNo
@@ -99,7 +102,7 @@ Public Class frmAudit
                     ' Exactly one row for this asset at the chosen site and location counts as a
                     ' completed audit (code 4). No rows, or more than one, records it as in the
                     ' wrong location (code 2).
-                    If ds.Tables(0).Rows.Count = 1 Then
+                    If ds.Tables(0).Select("AssetNo = '" & SqlText(strAssetNo) & "'").Length = 1 Then
                         clsDatabaseFunctions.InsertAudit(strAssetNo, 4, txtSite.Text, txtLocation.Text)
                         lblLastTransaction.Text = "Asset:" & strAssetNo & " Inserted as Completed Audit"
                     Else
@@ -182,6 +185,7 @@ Public Class frmAudit
             End If
 
         Catch ex As Exception
+            ValidateForm = False
             MessageBox.Show("Error ValidateForm:" & ex.Message)
         End Try
 
@@ -205,7 +209,7 @@ Public Class frmAudit
         Catch ex As Exception
             MessageBox.Show("Error PopulateForm" & ex.Message)
         Finally
-            ds.Dispose()
+            If ds IsNot Nothing Then ds.Dispose()
         End Try
 
     End Sub
@@ -272,7 +276,7 @@ Public Class frmAudit
         Catch ex As Exception
             MessageBox.Show("Error PopulateDG" & ex.Message)
         Finally
-            ds.Dispose()
+            If ds IsNot Nothing Then ds.Dispose()
         End Try
 
     End Sub

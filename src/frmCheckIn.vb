@@ -33,6 +33,7 @@ Public Class frmCheckIn
         gStrAssetNo = ""
         Dim AssetLookUp As New frmAsset
         AssetLookUp.ShowDialog()
+        AssetLookUp.Dispose()
         If Not gStrAssetNo = "" Then
             txtAssetNo.Text = gStrAssetNo
             ' Cleared again so a later lookup cannot pick up this asset number.
@@ -83,6 +84,7 @@ Public Class frmCheckIn
             End If
 
         Catch ex As Exception
+            blnValok = False
             MsgBox("ValidateForm : " + ex.ToString)
         End Try
         Return blnValok

@@ -51,6 +51,7 @@ Public Class frmCheckOut
 
         Dim frmO As New frmAsset
         frmO.ShowDialog()
+        frmO.Dispose()
         If gStrAssetNo = "" Then Exit Sub
         Me.txtAssetNo.Text = gStrAssetNo
         gStrAssetNo = ""
@@ -66,6 +67,7 @@ Public Class frmCheckOut
             gStrContactBarcode = ""
             Dim frmO As New frmEmployee
             frmO.ShowDialog()
+            frmO.Dispose()
             If gStrContactBarcode = "" Then Exit Sub
             Me.txtContact.Text = gStrContactBarcode
             gStrContactBarcode = ""
@@ -75,6 +77,7 @@ Public Class frmCheckOut
         gStrContactBarcode = ""
         Dim frmC As New frmCompanyEmployee
         frmC.ShowDialog()
+        frmC.Dispose()
         If gStrContactBarcode = "" Then Exit Sub
         Me.txtContact.Text = gStrContactBarcode
         gStrContactBarcode = ""
@@ -117,7 +120,7 @@ Public Class frmCheckOut
             End If
 
         Catch ex As Exception
-
+            MsgBox("btnSave_Click() : " & ex.ToString)
         End Try
     End Sub
 
@@ -180,6 +183,7 @@ Public Class frmCheckOut
             End If
 
         Catch ex As Exception
+            ValidateForm = False
             MsgBox("ScannerRead() : " & ex.ToString)
         End Try
     End Function

@@ -16,6 +16,7 @@ Public Class frmCompanyEmployee
     ''' changes which value is stored.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If dgContactCompany.CurrentRowIndex = -1 OrElse IsDBNull(dgContactCompany.Item(dgContactCompany.CurrentRowIndex, 2)) Then Exit Sub
         gStrContactBarcode = dgContactCompany.Item(dgContactCompany.CurrentRowIndex, 2)
 
         Me.Close()

@@ -23,6 +23,7 @@ Public Class frmDepartment
     ''' Column 1 is DepartmentBarcode; the ID column at 0 is hidden by zero width.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If dgDepartment.CurrentRowIndex = -1 OrElse IsDBNull(dgDepartment.Item(dgDepartment.CurrentRowIndex, 1)) Then Exit Sub
         gStrDepartmentCode = dgDepartment.Item(dgDepartment.CurrentRowIndex, 1)
 
         Me.Close()

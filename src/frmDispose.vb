@@ -13,6 +13,7 @@ Public Class frmDispose
         fAsset = New frmAsset
 
         fAsset.ShowDialog()
+        fAsset.Dispose()
         ' gStrAssetNo was cleared before the dialog, so an empty value here means no asset was
         ' picked and the box keeps its current text.
         If gStrAssetNo = "" Then Exit Sub
@@ -103,6 +104,7 @@ Public Class frmDispose
             End If
 
         Catch ex As Exception
+            ValidateForm = False
             MessageBox.Show("Error ValidateForm:" & ex.Message)
         End Try
 

@@ -23,6 +23,7 @@ Public Class frmEditAsset
         Try
             Dim frmSearchAssetNo As New frmAsset
             frmSearchAssetNo.ShowDialog()
+            frmSearchAssetNo.Dispose()
             ' The lookup forms hand back their pick through gStrAssetNo. An empty value means
             ' nothing was picked, and the grid is left as it was.
             If gStrAssetNo = "" Then
@@ -43,6 +44,7 @@ Public Class frmEditAsset
         Try
             Dim frmSearchSiteCode As New frmSite
             frmSearchSiteCode.ShowDialog()
+            frmSearchSiteCode.Dispose()
             If gStrSiteCode = "" Then
                 Exit Sub
             Else
@@ -67,6 +69,7 @@ Public Class frmEditAsset
                 gStrSiteCode = txtSite.Text
                 Dim frmSearchLocationCode As New frmLocation
                 frmSearchLocationCode.ShowDialog()
+                frmSearchLocationCode.Dispose()
                 If gStrLocationCode = "" Then
                     Exit Sub
                 Else
@@ -93,6 +96,7 @@ Public Class frmEditAsset
                 gStrAssetNo = CStr(dgAsset.Item(dgAsset.CurrentRowIndex, 1))
                 Dim frmAddAsset As New frmNewAsset
                 frmAddAsset.ShowDialog()
+                frmAddAsset.Dispose()
                 gStrAssetNo = ""
 
             End If
@@ -154,7 +158,7 @@ Public Class frmEditAsset
             Scanner.scanEnable()
             Scanner.Listeners = AddressOf ScannerRead
         Catch ex As Exception
-
+            MessageBox.Show("Error frmEditAsset_Load " & ex.Message)
         End Try
 
     End Sub

@@ -57,6 +57,7 @@ Public Class frmEmployee
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 2 of the selected grid row is the barcode, which is returned to the caller
         ' through gStrContactBarcode.
+        If dgContactEmployee.CurrentRowIndex = -1 OrElse IsDBNull(dgContactEmployee.Item(dgContactEmployee.CurrentRowIndex, 2)) Then Exit Sub
         gStrContactBarcode = dgContactEmployee.Item(dgContactEmployee.CurrentRowIndex, 2)
         Me.Close()
     End Sub

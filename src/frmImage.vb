@@ -46,6 +46,7 @@ Public Class frmImage
             bmp = New Bitmap(Me.picSig1.Width, Me.picSig1.Height)
             bmp = Me.picSig1.Image
             Dim G As Graphics = Graphics.FromImage(bmp)
+            If public_G IsNot Nothing Then public_G.Dispose()
             public_G = G
             DRAW = YES
         Catch ex As Exception
@@ -103,6 +104,7 @@ Public Class frmImage
         G.Clear(Color.LightSkyBlue)
         G.DrawString(str, Font1, SolidBrush1, 0.0F, 0.0F)
         G.DrawRectangle(pen, 0, 0, Me.picSig1.Width - 1, Me.picSig1.Height - 1)
+        If Me.picSig1.Image IsNot Nothing Then Me.picSig1.Image.Dispose()
         Me.picSig1.Image = Nothing
         Me.picSig1.Image = bmp
 
@@ -114,6 +116,9 @@ Public Class frmImage
         SigCounter = 0
         G.Dispose()
         G = Nothing
+        pen.Dispose()
+        Font1.Dispose()
+        SolidBrush1.Dispose()
     End Sub
     Private Sub btnSign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSign.Click
         If btnSign.Text = "Customer Sign" Then

@@ -34,6 +34,7 @@ Public Class frmLocation
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 1 is LocationBarcode, because column 0 is the zero-width CEID column; reordering
         ' the table style changes what is returned.
+        If dgSite.CurrentRowIndex = -1 OrElse IsDBNull(dgSite.Item(dgSite.CurrentRowIndex, 1)) Then Exit Sub
         gStrLocationCode = dgSite(dgSite.CurrentRowIndex, 1)
         Me.Close()
     End Sub
@@ -47,6 +48,7 @@ Public Class frmLocation
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         Dim NewLocation As New frmNewLocation
         NewLocation.ShowDialog()
+        NewLocation.Dispose()
         ' Reloads after the dialog closes so a newly added location appears.
         populateDG()
     End Sub

@@ -29,9 +29,9 @@ Public Class frmMaintenance
         If clsDatabaseFunctions.AssetExists(strAssetNo) Then
             Try
                 ds = clsDatabaseFunctions.GetAssetDataSet(strAssetNo)
-                ' AssetExists is checked first, so at least one row is expected; only the first
-                ' row's Description is shown.
-                txtDescription.Text = ds.Tables(0).Rows(0).Item("Description")
+                ' AssetExists is checked first, so the row with this very number is expected; the
+                ' lookup also returns numbers that end with it, and those are passed over.
+                txtDescription.Text = ds.Tables(0).Select("AssetNo = '" & SqlText(strAssetNo) & "'")(0).Item("Description")
             Catch ex As Exception
                 MessageBox.Show("Error PopulateText " & ex.Message)
             Finally
@@ -52,6 +52,7 @@ Public Class frmMaintenance
             gStrContactBarcode = ""
             Dim myForm As New frmEmployee
             myForm.ShowDialog()
+            myForm.Dispose()
             If gStrContactBarcode = "" Then
             Else
                 txtContact.Text = gStrContactBarcode
@@ -62,6 +63,7 @@ Public Class frmMaintenance
             gStrContactBarcode = ""
             Dim myForm As New frmCompanyEmployee
             myForm.ShowDialog()
+            myForm.Dispose()
             If gStrContactBarcode = "" Then
             Else
                 txtContact.Text = gStrContactBarcode
@@ -75,6 +77,7 @@ Public Class frmMaintenance
         gStrAssetNo = ""
         Dim Myform As New frmAsset
         Myform.ShowDialog()
+        Myform.Dispose()
         If gStrAssetNo = "" Then
             Exit Sub
         Else
@@ -95,7 +98,7 @@ Public Class frmMaintenance
                 txtAssetNo.Focus()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error btnSave_Click " & ex.Message)
         End Try
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -132,6 +135,7 @@ Public Class frmMaintenance
                 MessageBox.Show("Asset Does not exist.")
             End If
         Catch ex As Exception
+            blSucess = False
             MessageBox.Show("Error ValidateForm " & ex.Message)
         End Try
         Return blSucess

@@ -36,6 +36,7 @@ Public Class frmMove
 
         Dim windowSearch As New frmSite
         windowSearch.ShowDialog()
+        windowSearch.Dispose()
 
         If gStrSiteCode = "" Then
             Exit Sub
@@ -57,6 +58,7 @@ Public Class frmMove
             gStrSiteCode = txtToSite.Text
             Dim windowSearch As New frmLocation
             windowSearch.ShowDialog()
+            windowSearch.Dispose()
 
             If gStrLocationCode = "" Then
                 Exit Sub
@@ -75,6 +77,7 @@ Public Class frmMove
 
         Dim windowSearch As New frmAsset
         windowSearch.ShowDialog()
+        windowSearch.Dispose()
 
         If gStrAssetNo = "" Then
             Exit Sub
@@ -114,6 +117,7 @@ Public Class frmMove
             End If
 
         Catch ex As Exception
+            blnvalid = False
             MessageBox.Show("Error ValidateForm " & ex.Message)
         End Try
         Return blnvalid

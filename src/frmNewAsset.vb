@@ -8,6 +8,7 @@ Public Class frmNewAsset
     Private Sub btnDepartment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDepartment.Click
         Dim d As New frmDepartment()
         d.ShowDialog()
+        d.Dispose()
 
         Dim responded As String = gStrDepartmentCode
         If responded = "" Then
@@ -22,6 +23,7 @@ Public Class frmNewAsset
 
         Dim d As New frmAssetType()
         d.ShowDialog()
+        d.Dispose()
 
         Dim responded As String = gStrAssetType
         If responded = "" Then
@@ -47,6 +49,7 @@ Public Class frmNewAsset
 
         Dim d As New frmLocation()
         d.ShowDialog()
+        d.Dispose()
 
         Dim responded As String = gStrLocationCode
         If responded = "" Then
@@ -62,6 +65,7 @@ Public Class frmNewAsset
         gStrSiteCode = ""
         Dim d As New frmSite()
         d.ShowDialog()
+        d.Dispose()
 
         Dim responded As String = gStrSiteCode
         If responded = "" Then
@@ -97,7 +101,7 @@ Public Class frmNewAsset
     ''' <summary>
     ''' Returns True only when the asset number passes the duplicate rule and site, location and
     ''' asset type are filled and exist. If any lookup throws, the error is shown and the result
-    ''' stays as set before the throw.
+    ''' is False.
     ''' </summary>
     Private Function ValidateForm() As Boolean
         ValidateForm = True
@@ -107,7 +111,7 @@ Public Class frmNewAsset
             ' Only a new asset is rejected when its number is already stored. An edit keeps its
             ' own existing number.
             If gStrAssetNo = "" Then
-                If ds.Tables(0).Rows.Count = 0 Then
+                If ds.Tables(0).Select("AssetNo = '" & SqlText(Me.txtAssetNo.Text) & "'").Length = 0 Then
                     ValidateForm = True
                 Else
                     ValidateForm = False
@@ -143,9 +147,10 @@ Public Class frmNewAsset
 
             End If
         Catch ex As Exception
+            ValidateForm = False
             MessageBox.Show("Error ValidateForm:" & ex.Message)
         Finally
-            ds.Dispose()
+            If ds IsNot Nothing Then ds.Dispose()
         End Try
     End Function
 
@@ -177,15 +182,16 @@ Public Class frmNewAsset
         Try
 
             ds = clsDatabaseFunctions.GetAssetDataSet(strAssetNo)
-            ' Reads only the first row, so the asset number must match a stored asset. A missing
-            ' row ends up in the error message.
-            Me.txtAssetNo.Text = CStr(ds.Tables(0).Rows(0).Item("AssetNo"))
-            Me.txtAssetType.Text = CStr(ds.Tables(0).Rows(0).Item("AssetTypeCode"))
-            Me.txtSite.Text = CStr(ds.Tables(0).Rows(0).Item("SiteCode"))
-            Me.txtLocation.Text = CStr(ds.Tables(0).Rows(0).Item("LocationCode"))
-            Me.txtDescription.Text = CStr(ds.Tables(0).Rows(0).Item("Description"))
-            Me.txtSerial.Text = CStr(ds.Tables(0).Rows(0).Item("SerialNo"))
-            Me.txtDepartment.Text = CStr(ds.Tables(0).Rows(0).Item("DepartmentCode"))
+            ' Reads the row with this very number, not one that only ends with it. A missing row
+            ' ends up in the error message.
+            Dim row As DataRow = ds.Tables(0).Select("AssetNo = '" & SqlText(strAssetNo) & "'")(0)
+            Me.txtAssetNo.Text = CStr(row.Item("AssetNo"))
+            Me.txtAssetType.Text = CStr(row.Item("AssetTypeCode"))
+            Me.txtSite.Text = CStr(row.Item("SiteCode"))
+            Me.txtLocation.Text = CStr(row.Item("LocationCode"))
+            Me.txtDescription.Text = CStr(row.Item("Description"))
+            Me.txtSerial.Text = CStr(row.Item("SerialNo"))
+            Me.txtDepartment.Text = CStr(row.Item("DepartmentCode"))
             Me.Text = "Edit Asset"
             ' Keeps the global site in step with the loaded asset, so the location button works
             ' against it.
@@ -194,8 +200,10 @@ Public Class frmNewAsset
         Catch ex As Exception
             MessageBox.Show("Error PopulateForm:" & ex.Message)
         Finally
-            ds.Clear()
-            ds.Dispose()
+            If ds IsNot Nothing Then
+                ds.Clear()
+                ds.Dispose()
+            End If
         End Try
     End Sub
 

@@ -89,7 +89,7 @@ Public Class frmNewAssetType
     End Sub
 
     Private Sub txtSerial_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSerial.LostFocus
-        InputPanel1.Enabled = True
+        InputPanel1.Enabled = False
     End Sub
 
     Private Sub frmNewAssetType_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -11,7 +11,8 @@ Public Class frmNewLocation
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Duplicates are checked within the site chosen on frmSite, so gStrSiteCode must be set
-        ' before this form opens.
+        ' before this form opens. An empty box saves nothing.
+        If txtLocation.Text = "" Then Exit Sub
         If LocationExists(gStrSiteCode, txtLocation.Text) Then
             MessageBox.Show("Location Already Exists.")
             Exit Sub

@@ -24,6 +24,7 @@ Public Class frmSite
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 0 is the hidden SiteID (width 0), so index 1 reads SiteBarcode; the styles apply
         ' only to a table named "Table". A current row must exist.
+        If dgSite.CurrentRowIndex = -1 OrElse IsDBNull(dgSite.Item(dgSite.CurrentRowIndex, 1)) Then Exit Sub
         gStrSiteCode = dgSite.Item(dgSite.CurrentRowIndex, 1)
         Me.Close()
     End Sub

@@ -127,7 +127,7 @@ Module mdlSQLCE
             MessageBox.Show(sqlexception.Message)
 
         Finally
-
+            connection.Dispose()
         End Try
 
     End Sub
@@ -174,16 +174,17 @@ Module mdlSQLCE
     End Sub
 
     Public Sub SQLCEExecuteSQLStatement(ByVal strSQL As String, ByVal strConnectionStringCE As String)
+        Dim myCEConnection As SqlCeConnection = Nothing
+        Dim sqlCommand As SqlCeCommand = Nothing
         Try
             ' With no database file the statement is skipped without any message.
             If File.Exists(strSQLCEDatabase) = True Then
 
-                Dim myCEConnection As New SqlCeConnection(strConnectionStringCE)
+                myCEConnection = New SqlCeConnection(strConnectionStringCE)
                 ' Each call opens and closes its own connection, so statements share no
                 ' transaction; a failure after earlier CREATE TABLE calls leaves those tables in
                 ' place.
                 myCEConnection.Open()
-                Dim sqlCommand As SqlCeCommand
 
                 sqlCommand = New SqlCeCommand(strSQL, myCEConnection)
                 sqlCommand.CommandType = CommandType.Text
@@ -195,6 +196,8 @@ Module mdlSQLCE
         Catch sqlexception As SqlCeException
             MessageBox.Show(sqlexception.Message)
         Finally
+            If sqlCommand IsNot Nothing Then sqlCommand.Dispose()
+            If myCEConnection IsNot Nothing Then myCEConnection.Dispose()
         End Try
     End Sub
 
@@ -206,9 +209,10 @@ Module mdlSQLCE
         ' Stays Nothing on any exception, so callers must check for Nothing before use.
         Dim dsReturn As DataSet = Nothing
         Dim dsTemp As New DataSet
+        Dim mySqlCeConnection As SqlCeConnection = Nothing
 
         Try
-            Dim mySqlCeConnection As New SqlCeConnection(strConnectionStringCE)
+            mySqlCeConnection = New SqlCeConnection(strConnectionStringCE)
             Dim mySqlCeDataAdapter As SqlCeDataAdapter
 
             mySqlCeConnection.Open()
@@ -226,6 +230,7 @@ Module mdlSQLCE
             MessageBox.Show(exception.Message)
         Finally
             dsTemp.Dispose()
+            If mySqlCeConnection IsNot Nothing Then mySqlCeConnection.Dispose()
         End Try
         Return dsReturn
     End Function

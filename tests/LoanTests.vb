@@ -85,4 +85,12 @@ Public Class LoanTests
         Assert.Equal({"Must Select an Asset", "Must Select an Asset that exists"}, Messages)
         Assert.Empty(Rows("SELECT * FROM CheckIn WHERE AssetNo = 'CI199'"))
     End Sub
+
+    <Fact>
+    Public Sub AContactBarcodeIsStoredAsItIsRead()
+        clsDatabaseFunctions.InsertContacts("0108", 1)
+        clsDatabaseFunctions.InsertContacts("C0100", 0)
+        Assert.Single(clsDatabaseFunctions.GetEmployeeDataSet("0108").Tables(0).Rows)
+        Assert.Single(clsDatabaseFunctions.GetOtherCompanyEmployeeDataSet("C0100").Tables(0).Rows)
+    End Sub
 End Class

@@ -55,7 +55,7 @@ Public Class NewAssetTests
             PressKey(f, Keys.Enter)
         Next
         Assert.Equal({"Asset Already exists", "Must Select A Site", "Must Select a Location", "Must Select an Asset Type",
-                      "Asset Already exists", "Asset Must Have an AssetNo", "Must Select A Site that Exists", "Must Select A Location that Exists at this Site",
+                      "Asset Must Have an AssetNo", "Must Select A Site that Exists", "Must Select A Location that Exists at this Site",
                       "Must Select An Asset Type that Exists"}, Messages)
         Assert.Empty(Rows("SELECT * FROM Asset WHERE AssetNo = 'NA201'"))
         Messages.Clear()
@@ -120,5 +120,21 @@ Public Class NewAssetTests
         Assert.Equal(1, Rows("SELECT * FROM NewAssetType WHERE AssetTypeCode = 'TX7'").Count)
         Assert.Empty(Rows("SELECT * FROM AssetType WHERE AssetTypeBarcode = 'TX8'"))
         Assert.Equal({"Asset Type  already exists", "Duration must be a number"}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ALookupWhoseSearchFindsNothingStaysOpenOnOK()
+        mdlSubMain.gStrSiteCode = "S1"
+        For Each pick As Object() In {New Object() {New frmSite(), "txtSite"}, New Object() {New frmLocation(), "txtSite"},
+                                      New Object() {New frmAssetType(), "txtAssetType"}, New Object() {New frmDepartment(), "txtDepartment"},
+                                      New Object() {New frmEmployee(), "txtContact"}, New Object() {New frmCompanyEmployee(), "txtContact"},
+                                      New Object() {New frmAsset(), "txtAssetNo"}}
+            Dim lookup As Form = CType(pick(0), Form)
+            lookup.Show()
+            lookup.Controls.Find(CStr(pick(1)), True)(0).Text = "none"
+            CType(lookup.Controls.Find("btnSearch", True)(0), Button).PerformClick()
+            PressKey(lookup, Keys.Enter)
+            Assert.True(lookup.Visible, lookup.GetType().Name)
+        Next
     End Sub
 End Class

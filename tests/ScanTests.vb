@@ -69,6 +69,7 @@ Public Class ScanTests
     Public Sub EditAssetListsTheScannedAssetOrSiteThenLocation()
         AddAsset("SE100", "S2", "L21")
         AddAsset("SE101", "S2", "L22")
+        Dim move As frmMove = Open(Of frmMove)(Function(m) m.btnMove)
         Dim f As frmEditAsset = Open(Of frmEditAsset)(Function(m) m.btnEditAsset)
         Scan(f.Scanner, "SE100")
         Assert.Equal({"SE100"}, CType(f.dgAsset.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("AssetNo"))))
@@ -79,6 +80,9 @@ Public Class ScanTests
         Dim listed = CType(f.dgAsset.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("AssetNo")))
         Assert.Contains("SE101", listed)
         Assert.DoesNotContain("SE100", listed)
+        f.Close()
+        Scan(move.Scanner, "S1")
+        Assert.Equal("S1", move.txtToSite.Text)
     End Sub
 
     <Fact>

@@ -43,4 +43,50 @@ Public Class StartTests
         mdlSQLCE.SQLCEExecuteSQLStatement("INSERT INTO Nowhere (A) VALUES (1)", mdlSQLCE.strConnectionStringCE)
         Assert.Contains("no such table", Assert.Single(Messages))
     End Sub
+
+    <Fact>
+    Public Sub AnUnreadableDatabaseIsReportedWithoutACrash()
+        AddAsset("UR100", "S1", "L11")
+        Dim saved As String = mdlSQLCE.strConnectionStringCE
+        Dim breakDatabase As Action = Sub() mdlSQLCE.strConnectionStringCE = "Data Source=Data/Missing.sdf"
+        Try
+            breakDatabase()
+            Assert.False(clsDatabaseFunctions.SiteExists("S1"))
+            Assert.False(clsDatabaseFunctions.LocationExists("S1", "L11"))
+            Assert.False(clsDatabaseFunctions.AssetTypeExists("T1"))
+            Assert.False(clsDatabaseFunctions.AssetExists("UR100"))
+            Assert.Equal(0, clsDatabaseFunctions.AssetGetNumberOfDays("UR100"))
+            mdlSQLCE.strConnectionStringCE = saved
+
+            Dim audit As frmAudit = Open(Of frmAudit)(Function(m) m.btnAudit)
+            audit.txtSite.Text = "S1"
+            Dialogs.Enqueue(Sub(d)
+                                breakDatabase()
+                                PickLocation("L11")(d)
+                            End Sub)
+            audit.btnLocation.PerformClick()
+            Assert.Equal("L11", audit.txtLocation.Text)
+            mdlSQLCE.strConnectionStringCE = saved
+            Dialogs.Enqueue(Sub(d)
+                                PickAsset("UR100")(d)
+                                breakDatabase()
+                            End Sub)
+            audit.btnAssetNo.PerformClick()
+            Assert.Equal("UR100", audit.txtAssetNo.Text)
+            mdlSQLCE.strConnectionStringCE = saved
+
+            Dim edit As frmEditAsset = Open(Of frmEditAsset)(Function(m) m.btnEditAsset)
+            edit.PopulateDG("UR100", "", "")
+            breakDatabase()
+            Dim shown As Boolean
+            Dialogs.Enqueue(Sub(d)
+                                shown = TypeOf d Is frmNewAsset
+                                d.Close()
+                            End Sub)
+            edit.btnEdit.PerformClick()
+            Assert.True(shown)
+        Finally
+            mdlSQLCE.strConnectionStringCE = saved
+        End Try
+    End Sub
 End Class
