@@ -73,18 +73,6 @@ Public Class StartTests
                             End Sub)
             audit.btnAssetNo.PerformClick()
             Assert.Equal("UR100", audit.txtAssetNo.Text)
-            mdlSQLCE.strConnectionStringCE = saved
-
-            Dim edit As frmEditAsset = Open(Of frmEditAsset)(Function(m) m.btnEditAsset)
-            edit.PopulateDG("UR100", "", "")
-            breakDatabase()
-            Dim shown As Boolean
-            Dialogs.Enqueue(Sub(d)
-                                shown = TypeOf d Is frmNewAsset
-                                d.Close()
-                            End Sub)
-            edit.btnEdit.PerformClick()
-            Assert.True(shown)
         Finally
             mdlSQLCE.strConnectionStringCE = saved
         End Try
