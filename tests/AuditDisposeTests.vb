@@ -1,4 +1,4 @@
-' Jobs 10, 11 and 12: audit a site and location, dispose of an asset and log its maintenance.
+' Audit a site and location, dispose of an asset and log its maintenance.
 Public Class AuditDisposeTests
     Inherits FormTest
 

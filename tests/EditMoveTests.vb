@@ -1,4 +1,4 @@
-' Jobs 6 and 7: edit an asset found through the lookups, and move one.
+' Edit an asset found through the lookups, and move one.
 Public Class EditMoveTests
     Inherits FormTest
 

@@ -1,4 +1,4 @@
-' Jobs 8 and 9: check out to a contact picked through the lookups, and check in.
+' Check out to a contact picked through the lookups, and check in.
 Public Class LoanTests
     Inherits FormTest
 

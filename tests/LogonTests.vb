@@ -1,4 +1,4 @@
-' Job 2, through frmLogon as Main shows it; an asset saved after logon is logged with the user's id.
+' Logon, through frmLogon as Main shows it; an asset saved after logon is logged with the user's id.
 Public Class LogonTests
     Inherits FormTest
 

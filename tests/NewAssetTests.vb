@@ -1,4 +1,4 @@
-' Jobs 3, 4 and 5: a new asset, picked through the lookups, and the location and asset type that
+' A new asset, picked through the lookups, and the location and asset type that
 ' those lookups add.
 Public Class NewAssetTests
     Inherits FormTest

@@ -1,4 +1,4 @@
-' Job 13: barcodes read through the scanner stand-in, a line at a time, by the forms as the main
+' Barcodes read through the scanner stand-in, a line at a time, by the forms as the main
 ' menu opens them.
 Public Class ScanTests
     Inherits FormTest

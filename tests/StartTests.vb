@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Linq
 
-' Job 1 and the SQL Server CE replacement, through mdlSQLCE and clsDatabaseFunctions.
+' First start and the SQL Server CE replacement, through mdlSQLCE and clsDatabaseFunctions.
 Public Class StartTests
     Inherits FormTest
 
