@@ -431,7 +431,7 @@ Public Class clsDatabaseFunctions
 
     End Function
 
-    Public Shared Function GeNewAssetTypeDataSet()
+    Public Shared Function GetNewAssetTypeDataSet()
         Dim DS As DataSet
         Dim strSQL As String
         Try
