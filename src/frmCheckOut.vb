@@ -28,7 +28,7 @@ Public Class frmCheckOut
 
     Private Sub frmCheckOut_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Scanner.scanEnable()
-        Me.Text() = mdlSubMain.strProductName & " " & mdlSubMain.strVersion
+        Me.Text = mdlSubMain.strProductName & " " & mdlSubMain.strVersion
 
         Scanner.Listeners = New datalogic.pdc.DLScannerListener(AddressOf ScannerRead)
         ' The default contact type is set on load. After that it can be changed per check-out.

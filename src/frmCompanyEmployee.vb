@@ -8,7 +8,7 @@ Public Class frmCompanyEmployee
     ''' The search text is passed as typed; an empty box sends an empty string, as on load.
     ''' </summary>
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
-        PopulateDG(txtContact.Text.ToString)
+        PopulateDG(txtContact.Text)
     End Sub
 
     ''' <summary>

@@ -43,7 +43,6 @@ Public Class frmImage
         SigArrayY(SigMoves) = e.Y + 128
         SigMoves = SigMoves + 1
         Try
-            bmp = New Bitmap(Me.picSig1.Width, Me.picSig1.Height)
             bmp = Me.picSig1.Image
             Dim G As Graphics = Graphics.FromImage(bmp)
             If public_G IsNot Nothing Then public_G.Dispose()
@@ -88,12 +87,10 @@ Public Class frmImage
         PadHex = Mid(Hex(InNum), 1, 2).PadLeft(2, "0"c)
     End Function
     Private Sub clearImagebox(ByVal sText As String)
-        Dim str As String
         Dim G As Graphics
         Dim SolidBrush1 As SolidBrush
         Dim Font1 As Font
 
-        str = sText
         Dim pen As New Pen(Color.Black)
         Font1 = New Font("Arial", 16, FontStyle.Regular)
         SolidBrush1 = New SolidBrush(Color.Gray)
@@ -102,7 +99,7 @@ Public Class frmImage
         G = Graphics.FromImage(bmp)
 
         G.Clear(Color.LightSkyBlue)
-        G.DrawString(str, Font1, SolidBrush1, 0.0F, 0.0F)
+        G.DrawString(sText, Font1, SolidBrush1, 0.0F, 0.0F)
         G.DrawRectangle(pen, 0, 0, Me.picSig1.Width - 1, Me.picSig1.Height - 1)
         If Me.picSig1.Image IsNot Nothing Then Me.picSig1.Image.Dispose()
         Me.picSig1.Image = Nothing

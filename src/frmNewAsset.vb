@@ -10,8 +10,7 @@ Public Class frmNewAsset
         d.ShowDialog()
         d.Dispose()
 
-        Dim responded As String = gStrDepartmentCode
-        If responded = "" Then
+        If gStrDepartmentCode = "" Then
             Return
         End If
 
@@ -25,8 +24,7 @@ Public Class frmNewAsset
         d.ShowDialog()
         d.Dispose()
 
-        Dim responded As String = gStrAssetType
-        If responded = "" Then
+        If gStrAssetType = "" Then
             Return
         End If
 
@@ -51,8 +49,7 @@ Public Class frmNewAsset
         d.ShowDialog()
         d.Dispose()
 
-        Dim responded As String = gStrLocationCode
-        If responded = "" Then
+        If gStrLocationCode = "" Then
             Return
         End If
 
@@ -67,8 +64,7 @@ Public Class frmNewAsset
         d.ShowDialog()
         d.Dispose()
 
-        Dim responded As String = gStrSiteCode
-        If responded = "" Then
+        If gStrSiteCode = "" Then
             Return
         End If
 

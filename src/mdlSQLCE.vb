@@ -150,11 +150,9 @@ Module mdlSQLCE
                     ' silently skipped.
                     strSQL = "DROP TABLE " + strTable
 
-                    Dim stringSQL As String = strSQL
-
                     Dim sqlCommand As SqlCeCommand
 
-                    sqlCommand = New SqlCeCommand(stringSQL, sqlce_conn)
+                    sqlCommand = New SqlCeCommand(strSQL, sqlce_conn)
                     sqlCommand.CommandType = CommandType.Text
                     sqlCommand.ExecuteNonQuery()
                     sqlCommand.Dispose()
