@@ -132,8 +132,8 @@ Public Class frmAudit
         Try
             intResult = MsgBox("This will mark all unaudited items as missing. Proceed?", MsgBoxStyle.OKCancel, "Auditing")
             Select Case intResult
-                ' 1 is the OK result. Cancel or closing the box falls through and marks nothing.
-                Case 1
+                ' Cancel or closing the box falls through and marks nothing.
+                Case MsgBoxResult.Ok
                     ds = clsDatabaseFunctions.GetYetToAuditDataSet(txtSite.Text, txtLocation.Text)
                     strAssetNo = ""
                     For Each dr In ds.Tables(0).Rows
