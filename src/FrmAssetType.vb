@@ -34,9 +34,9 @@ Public Class frmAssetType
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
-        Dim FrmNewAssetType As New frmNewAssetType
-        FrmNewAssetType.ShowDialog()
-        FrmNewAssetType.Dispose()
+        Dim fNewAssetType As New frmNewAssetType
+        fNewAssetType.ShowDialog()
+        fNewAssetType.Dispose()
         ' Reload after the dialog closes so a newly added type shows up under the current search
         ' text.
         PopulateDG()

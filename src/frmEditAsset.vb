@@ -111,7 +111,7 @@ Public Class frmEditAsset
         Close()
     End Sub
 
-    Private Sub chkAssetNo_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAssetNo.CheckedChanged
+    Private Sub chkAssetNo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAssetNo.CheckedChanged
         If chkAssetNo.Checked = True Then
             ' Each handler acts only when its own box becomes checked, so clearing the other box
             ' here does not bounce back.
@@ -124,7 +124,7 @@ Public Class frmEditAsset
         End If
     End Sub
 
-    Private Sub chkSiteLocation_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSiteLocation.CheckedChanged
+    Private Sub chkSiteLocation_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSiteLocation.CheckedChanged
         If chkSiteLocation.Checked = True Then
             chkAssetNo.Checked = False
             txtSite.Text = ""
@@ -151,7 +151,7 @@ Public Class frmEditAsset
     Private Sub frmEditAsset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
-            ' Checking this box runs chkAssetNo_CheckStateChanged, so the form starts in asset
+            ' Checking this box runs chkAssetNo_CheckedChanged, so the form starts in asset
             ' number mode with the site and location boxes disabled.
             chkAssetNo.Checked = True
             Me.Text = strProductName & " " & strVersion

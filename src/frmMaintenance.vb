@@ -7,7 +7,7 @@ Public Class frmMaintenance
 
 
 #Region "Form Code"
-    Private Sub PopulateReasonCombo()
+    Private Sub PopulateConditionCombo()
         'THIS MODULE IS USED TO FILL A COMBOBOX ON A FORM
         Dim ds As DataSet
         Try
@@ -89,7 +89,7 @@ Public Class frmMaintenance
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             If ValidateForm() Then
-                ' SelectedValue holds the ConditionPCID column, which PopulateReasonCombo sets as
+                ' SelectedValue holds the ConditionPCID column, which PopulateConditionCombo sets as
                 ' the ValueMember.
                 clsDatabaseFunctions.InsertMaintenance(txtAssetNo.Text, cbCondition.SelectedValue, txtNotes.Text, dtpCompletedOn.Value, txtContact.Text)
                 ' Only the asset number is reset; date, condition, contact and notes stay in place
@@ -161,7 +161,7 @@ Public Class frmMaintenance
         Scanner.scanEnable()
         'DEFINE A SCANNER LISTENER TO CHECK FOR A BARCODE SCAN
         Scanner.Listeners = AddressOf ScannerRead
-        PopulateReasonCombo()
+        PopulateConditionCombo()
     End Sub
     Private Sub txtAssetNo_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAssetNo.GotFocus
         InputPanel1.Enabled = True

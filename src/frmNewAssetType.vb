@@ -1,5 +1,5 @@
 Public Class frmNewAssetType
-    Public Scanner As DataLogic.PDC.DLScanner = New DataLogic.PDC.DLScanner
+    Public Scanner As datalogic.pdc.DLScanner = New datalogic.pdc.DLScanner
     Private Sub frmNewAssetType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
         InputPanel1.Enabled = False
     End Sub
