@@ -20,16 +20,16 @@ Partial Class frmLocation
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer. 
     'Do not modify it using the code editor.
-    Friend WithEvents txtSite As System.Windows.Forms.TextBox
+    Friend WithEvents txtLocation As System.Windows.Forms.TextBox
     Friend WithEvents btnSearch As System.Windows.Forms.Button
-    Friend WithEvents dgSite As System.Windows.Forms.DataGrid
+    Friend WithEvents dgLocation As System.Windows.Forms.DataGrid
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnNew As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.txtSite = New System.Windows.Forms.TextBox
+        Me.txtLocation = New System.Windows.Forms.TextBox
         Me.btnSearch = New System.Windows.Forms.Button
-        Me.dgSite = New System.Windows.Forms.DataGrid
+        Me.dgLocation = New System.Windows.Forms.DataGrid
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnNew = New System.Windows.Forms.Button
@@ -40,12 +40,12 @@ Partial Class frmLocation
         Me.Site = New System.Windows.Forms.DataGridTextBoxColumn
         Me.SuspendLayout()
         '
-        'txtSite
+        'txtLocation
         '
-        Me.txtSite.Location = New System.Drawing.Point(3, 3)
-        Me.txtSite.Name = "txtSite"
-        Me.txtSite.Size = New System.Drawing.Size(156, 21)
-        Me.txtSite.TabIndex = 0
+        Me.txtLocation.Location = New System.Drawing.Point(3, 3)
+        Me.txtLocation.Name = "txtLocation"
+        Me.txtLocation.Size = New System.Drawing.Size(156, 21)
+        Me.txtLocation.TabIndex = 0
         '
         'btnSearch
         '
@@ -55,14 +55,14 @@ Partial Class frmLocation
         Me.btnSearch.TabIndex = 1
         Me.btnSearch.Text = "Search"
         '
-        'dgSite
+        'dgLocation
         '
-        Me.dgSite.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
-        Me.dgSite.Location = New System.Drawing.Point(3, 30)
-        Me.dgSite.Name = "dgSite"
-        Me.dgSite.Size = New System.Drawing.Size(234, 182)
-        Me.dgSite.TabIndex = 5
-        Me.dgSite.TableStyles.Add(Me.DataGridTableStyle1)
+        Me.dgLocation.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.dgLocation.Location = New System.Drawing.Point(3, 30)
+        Me.dgLocation.Name = "dgLocation"
+        Me.dgLocation.Size = New System.Drawing.Size(234, 182)
+        Me.dgLocation.TabIndex = 5
+        Me.dgLocation.TableStyles.Add(Me.DataGridTableStyle1)
         '
         'btnCancel
         '
@@ -128,9 +128,9 @@ Partial Class frmLocation
         Me.Controls.Add(Me.btnNew)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnOK)
-        Me.Controls.Add(Me.dgSite)
+        Me.Controls.Add(Me.dgLocation)
         Me.Controls.Add(Me.btnSearch)
-        Me.Controls.Add(Me.txtSite)
+        Me.Controls.Add(Me.txtLocation)
         Me.KeyPreview = True
         Me.Name = "frmLocation"
         Me.Text = "Location"

@@ -13,17 +13,17 @@ Public Class frmLocation
     End Sub
 
     Public Sub populateDG()
-        Dim dsTempSite As DataSet
+        Dim dsTempLocation As DataSet
         Try
-            dsTempSite = clsDatabaseFunctions.GetLocationDataSet(gStrSiteCode, txtSite.Text)
+            dsTempLocation = clsDatabaseFunctions.GetLocationDataSet(gStrSiteCode, txtLocation.Text)
             ' The table style maps to a table named "Table", so the returned table must carry that
             ' name for the hidden column and headers to apply.
-            dgSite.DataSource = dsTempSite.Tables(0)
+            dgLocation.DataSource = dsTempLocation.Tables(0)
         Catch exError As Exception
             MessageBox.Show("Error btnSearch_Click " & exError.Message())
         Finally
-            If Not (dsTempSite Is Nothing) Then
-                dsTempSite.Dispose()
+            If Not (dsTempLocation Is Nothing) Then
+                dsTempLocation.Dispose()
             End If
         End Try
     End Sub
@@ -34,8 +34,8 @@ Public Class frmLocation
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Column 1 is LocationBarcode, because column 0 is the zero-width CEID column; reordering
         ' the table style changes what is returned.
-        If dgSite.CurrentRowIndex = -1 OrElse IsDBNull(dgSite.Item(dgSite.CurrentRowIndex, 1)) Then Exit Sub
-        gStrLocationCode = dgSite(dgSite.CurrentRowIndex, 1)
+        If dgLocation.CurrentRowIndex = -1 OrElse IsDBNull(dgLocation.Item(dgLocation.CurrentRowIndex, 1)) Then Exit Sub
+        gStrLocationCode = dgLocation(dgLocation.CurrentRowIndex, 1)
         Me.Close()
     End Sub
 
@@ -62,11 +62,11 @@ Public Class frmLocation
         Me.Text = strProductName & " " & strVersion
     End Sub
 
-    Private Sub txtSite_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSite.GotFocus
+    Private Sub txtLocation_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLocation.GotFocus
         InputPanel1.Enabled = True
     End Sub
 
-    Private Sub txtSite_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSite.LostFocus
+    Private Sub txtLocation_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLocation.LostFocus
         InputPanel1.Enabled = False
     End Sub
 

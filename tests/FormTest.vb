@@ -121,7 +121,7 @@ Public MustInherit Class FormTest
 
     Protected Shared Function PickLocation(ByVal code As String) As Action(Of Form)
         Return Sub(d)
-                   PickRow(CType(d, frmLocation).dgSite, "LocationBarcode", code)
+                   PickRow(CType(d, frmLocation).dgLocation, "LocationBarcode", code)
                    CType(d, frmLocation).btnOK.PerformClick()
                End Sub
     End Function

@@ -78,7 +78,7 @@ Public Class NewAssetTests
                                                 newLocation.btnCancel.PerformClick()
                                             End Sub)
                             CType(d, frmLocation).btnNew.PerformClick()
-                            PickRow(CType(d, frmLocation).dgSite, "LocationBarcode", "L29")
+                            PickRow(CType(d, frmLocation).dgLocation, "LocationBarcode", "L29")
                             CType(d, frmLocation).btnOK.PerformClick()
                         End Sub)
         f.btnLocation.PerformClick()
@@ -125,7 +125,7 @@ Public Class NewAssetTests
     <Fact>
     Public Sub ALookupWhoseSearchFindsNothingStaysOpenOnOK()
         mdlSubMain.gStrSiteCode = "S1"
-        For Each pick As Object() In {New Object() {New frmSite(), "txtSite"}, New Object() {New frmLocation(), "txtSite"},
+        For Each pick As Object() In {New Object() {New frmSite(), "txtSite"}, New Object() {New frmLocation(), "txtLocation"},
                                       New Object() {New frmAssetType(), "txtAssetType"}, New Object() {New frmDepartment(), "txtDepartment"},
                                       New Object() {New frmEmployee(), "txtContact"}, New Object() {New frmCompanyEmployee(), "txtContact"},
                                       New Object() {New frmAsset(), "txtAssetNo"}}
